@@ -1,0 +1,91 @@
+Imports System.IO
+Imports System.Reflection
+Imports Xunit
+
+''' <summary>
+''' The window's jobs, raised through its controls' own events, in a scratch working folder with a
+''' Desktop folder of its own.
+''' </summary>
+Public Class Retr0MainTests
+    Implements IDisposable
+    Private ReadOnly Scratch As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+    Private ReadOnly Desktop As String = Path.Combine(Scratch, "Desktop")
+    Private ReadOnly TempFolder As String = Path.Combine(Scratch, "C:", "Retr0-Temp")
+    Private ReadOnly Main As Retr0_Main
+
+    Public Sub New()
+        Directory.CreateDirectory(Desktop)
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Desktop)
+        Directory.SetCurrentDirectory(Scratch)
+        Main = New Retr0_Main()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Main.Dispose()
+        Directory.SetCurrentDirectory(Path.GetTempPath())
+        Directory.Delete(Scratch, True)
+    End Sub
+
+    Private Shared Sub Raise(control As Control, name As String, e As EventArgs)
+        GetType(Control).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {e})
+    End Sub
+
+    <Fact>
+    Public Sub StartShowsVersionAndRemovesOldFiles()
+        Directory.CreateDirectory(Path.Combine(Desktop, "Retr0-Files"))
+        File.WriteAllText(Path.Combine(Desktop, "Retr0-Files", "old.txt"), "old")
+        Main.Show()
+        Assert.True(Main.Visible)
+        Assert.Equal(Global.Retr0.My.MySettings.Default.VersionNumber, Main.VerLabel.Text)
+        Assert.False(Directory.Exists(Path.Combine(Desktop, "Retr0-Files")))
+    End Sub
+
+    <Fact>
+    Public Sub LeftButtonDragMovesTheFormAndRightButtonDoesNot()
+        Main.Show()
+        Dim start As Point = Main.Location
+        Raise(Main.TPanel, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0))
+        Raise(Main.TPanel, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, 40, 25, 0))
+        Raise(Main.TPanel, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 40, 25, 0))
+        Assert.Equal(New Point(start.X + 30, start.Y + 15), Main.Location)
+        Raise(Main.TPanel, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 10, 10, 0))
+        Raise(Main.TPanel, "OnMouseMove", New MouseEventArgs(MouseButtons.Right, 0, 90, 90, 0))
+        Assert.Equal(New Point(start.X + 30, start.Y + 15), Main.Location)
+    End Sub
+
+    <Fact>
+    Public Sub ExitButtonHighlightsAndRemovesTheTempFolder()
+        Main.Show()
+        Raise(Main.ExitButton, "OnMouseHover", EventArgs.Empty)
+        Assert.Equal(Color.FromArgb(163, 24, 60), Main.ExitButton.BackColor)
+        Raise(Main.ExitButton, "OnMouseLeave", EventArgs.Empty)
+        Assert.Equal(Color.FromArgb(224, 45, 90), Main.ExitButton.BackColor)
+        Directory.CreateDirectory(TempFolder)
+        Raise(Main.ExitButton, "OnClick", EventArgs.Empty)
+        ' Application.Exit posts a quit message: take it off the queue, or the next modal box quits.
+        Application.DoEvents()
+        Assert.False(Directory.Exists(TempFolder))
+        Assert.True(Main.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheDeveloper()
+        Dim shown As String = Nothing
+        Using closer As New Timer With {.Interval = 100}
+            AddHandler closer.Tick,
+                Sub()
+                    For Each box As Form In Application.OpenForms
+                        If box IsNot Main Then
+                            shown = box.Text & ": " & box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)
+                            box.Close()
+                            Exit For
+                        End If
+                    Next
+                End Sub
+            closer.Start()
+            Main.Show()
+            Raise(Main.Retr0Label, "OnClick", EventArgs.Empty)
+        End Using
+        Assert.Equal("About: Developed By: Sample Developer", shown)
+    End Sub
+End Class
