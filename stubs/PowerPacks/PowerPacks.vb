@@ -33,8 +33,9 @@ Namespace Microsoft.VisualBasic.PowerPacks
 
         Private Sub PaintShapes(sender As Object, e As PaintEventArgs)
             e.Graphics.TranslateTransform(Left, Top)
-            For Each s As Shape In Shapes
-                s.Draw(e.Graphics)
+            ' As with controls, the first shape is the front one, so it is drawn last.
+            For i As Integer = Shapes.Count - 1 To 0 Step -1
+                Shapes(i).Draw(e.Graphics)
             Next
             e.Graphics.ResetTransform()
         End Sub
