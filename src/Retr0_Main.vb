@@ -83,10 +83,11 @@ Public Class Retr0_Main
                 If My.Computer.FileSystem.DirectoryExists("C:\Retr0-Temp") Then
                     My.Computer.FileSystem.DeleteDirectory("C:\Retr0-Temp", DeleteDirectoryOption.DeleteAllContents)
                 End If
+                My.Computer.FileSystem.CreateDirectory("C:\Retr0-Temp")
                 ' The download and extraction run on the UI thread inside one tick, so the window
                 ' freezes until they finish. The timeout is 500 ms.
                 My.Computer.Network.DownloadFile(
-                    "https://files.example/Retr0-Files/zip/master",
+                    My.Settings.DownloadAddress,
                     "C:\Retr0-Temp\Retr0-Files-master.zip",
                     False,
                     500

@@ -23,7 +23,8 @@ Public Class Retr0MainTests
     Public Sub Dispose() Implements IDisposable.Dispose
         Main.Dispose()
         Directory.SetCurrentDirectory(Path.GetTempPath())
-        Directory.Delete(Scratch, True)
+        ' Mono's IO can't remove the folder named "C:\Retr0-Temp\" that ExtractToDirectory leaves here.
+        Process.Start("rm", "-rf " & Scratch).WaitForExit()
     End Sub
 
     Private Shared Sub Raise(control As Control, name As String, e As EventArgs)
@@ -87,5 +88,37 @@ Public Class Retr0MainTests
             Raise(Main.Retr0Label, "OnClick", EventArgs.Empty)
         End Using
         Assert.Equal("About: Developed By: Sample Developer", shown)
+    End Sub
+
+    <Fact>
+    Public Sub DownloadReplacesTheDesktopFolderWithTheServedFiles()
+        Dim served As String = Path.Combine(Scratch, "served", "Retr0-Files")
+        Directory.CreateDirectory(Path.Combine(served, "Programs"))
+        File.WriteAllText(Path.Combine(served, "README.txt"), "read me")
+        File.WriteAllText(Path.Combine(served, "Programs", "Tool.bat"), "@echo tool")
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        Dim port As Integer = CType(probe.LocalEndpoint, Net.IPEndPoint).Port
+        probe.Stop()
+        Global.Retr0.My.MySettings.Default("DownloadAddress") = "http://127.0.0.1:" & port & "/Retr0-Files/zip/master"
+        Dim files As String = Path.Combine(Desktop, "Retr0-Files")
+        Using FilesServer.Start(port, Path.Combine(Scratch, "served"))
+            Main.Show()
+            Directory.CreateDirectory(files)
+            File.WriteAllText(Path.Combine(files, "old.txt"), "old")
+            Main.DLButton.PerformClick()
+            Dim deadline As Date = Date.Now.AddSeconds(30)
+            While Main.PGLabel.Text <> "Complete!" AndAlso Date.Now < deadline
+                Application.DoEvents()
+                Threading.Thread.Sleep(10)
+            End While
+        End Using
+        Assert.Equal("Complete!", Main.PGLabel.Text)
+        Assert.Equal(500, Main.Fronting.Width)
+        Assert.Equal({"Programs/Tool.bat", "README.txt"},
+                     Directory.GetFiles(files, "*", SearchOption.AllDirectories).Select(Function(f) f.Substring(files.Length + 1)).OrderBy(Function(f) f))
+        Assert.Equal("read me", File.ReadAllText(Path.Combine(files, "README.txt")))
+        Assert.Equal("@echo tool", File.ReadAllText(Path.Combine(files, "Programs", "Tool.bat")))
+        Assert.False(Directory.Exists(TempFolder))
     End Sub
 End Class

@@ -18,6 +18,14 @@ Namespace My
                 Return CType(Me("VersionNumber"), String)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://files.example/Retr0-Files/zip/master")> _
+        Public ReadOnly Property DownloadAddress() As String
+            Get
+                Return CType(Me("DownloadAddress"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _

@@ -26,6 +26,10 @@ Namespace My
             Return IO.Directory.Exists(IO.Path.GetFullPath(directory))
         End Function
 
+        Public Sub CreateDirectory(directory As String)
+            Proxy.CreateDirectory(directory)
+        End Sub
+
         Public Sub DeleteDirectory(directory As String, onDirectoryNotEmpty As DeleteDirectoryOption)
             Proxy.DeleteDirectory(directory, onDirectoryNotEmpty)
         End Sub

@@ -1,0 +1,1 @@
+@echo Hello from Retr0-Files
