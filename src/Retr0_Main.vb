@@ -89,8 +89,11 @@ Public Class Retr0_Main
                 My.Computer.Network.DownloadFile(
                     My.Settings.DownloadAddress,
                     "C:\Retr0-Temp\Retr0-Files-master.zip",
+                    "",
+                    "",
                     False,
-                    500
+                    500,
+                    False
                 )
                 System.IO.Compression.ZipFile.ExtractToDirectory("C:\Retr0-Temp\Retr0-Files-master.zip", "C:\Retr0-Temp\")
                 ' PreCheck and MoveTo are the same path. MoveDirectory fails on an existing
