@@ -86,24 +86,33 @@ Public Class Retr0_Main
                 My.Computer.FileSystem.CreateDirectory("C:\Retr0-Temp")
                 ' The download and extraction run on the UI thread inside one tick, so the window
                 ' freezes until they finish. The timeout is 500 ms.
-                My.Computer.Network.DownloadFile(
-                    My.Settings.DownloadAddress,
-                    "C:\Retr0-Temp\Retr0-Files-master.zip",
-                    "",
-                    "",
-                    False,
-                    500,
-                    False
-                )
-                System.IO.Compression.ZipFile.ExtractToDirectory("C:\Retr0-Temp\Retr0-Files-master.zip", "C:\Retr0-Temp\")
-                ' PreCheck and MoveTo are the same path. MoveDirectory fails on an existing
-                ' target, so the old copy is deleted first.
-                If My.Computer.FileSystem.DirectoryExists(PreCheck) Then
-                    My.Computer.FileSystem.DeleteDirectory(PreCheck, DeleteDirectoryOption.DeleteAllContents)
-                    My.Computer.FileSystem.MoveDirectory("C:\Retr0-Temp\Retr0-Files-master\", MoveTo)
-                ElseIf My.Computer.FileSystem.DirectoryExists(PreCheck) = False Then
-                    My.Computer.FileSystem.MoveDirectory("C:\Retr0-Temp\Retr0-Files-master\", MoveTo)
-                End If
+                Try
+                    My.Computer.Network.DownloadFile(
+                        My.Settings.DownloadAddress,
+                        "C:\Retr0-Temp\Retr0-Files-master.zip",
+                        "",
+                        "",
+                        False,
+                        500,
+                        False
+                    )
+                    System.IO.Compression.ZipFile.ExtractToDirectory("C:\Retr0-Temp\Retr0-Files-master.zip", "C:\Retr0-Temp\")
+                    ' PreCheck and MoveTo are the same path. MoveDirectory fails on an existing
+                    ' target, so the old copy is deleted first.
+                    If My.Computer.FileSystem.DirectoryExists(PreCheck) Then
+                        My.Computer.FileSystem.DeleteDirectory(PreCheck, DeleteDirectoryOption.DeleteAllContents)
+                        My.Computer.FileSystem.MoveDirectory("C:\Retr0-Temp\Retr0-Files-master\", MoveTo)
+                    ElseIf My.Computer.FileSystem.DirectoryExists(PreCheck) = False Then
+                        My.Computer.FileSystem.MoveDirectory("C:\Retr0-Temp\Retr0-Files-master\", MoveTo)
+                    End If
+                Catch ex As Exception
+                    ' A failed download, extraction or move stops the bar like a lost connection
+                    ' does, and the temp folder goes with it.
+                    Timer.Stop()
+                    Fronting.Width = 0
+                    My.Computer.FileSystem.DeleteDirectory("C:\Retr0-Temp", DeleteDirectoryOption.DeleteAllContents)
+                    MsgBox("Download Failed!", 0, "Error!")
+                End Try
             ElseIf My.Computer.Network.IsAvailable = False Then
                 ' Resetting the width stops the 200 px cleaning step from running.
                 Timer.Stop()

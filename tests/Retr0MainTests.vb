@@ -69,8 +69,8 @@ Public Class Retr0MainTests
         Assert.True(Main.IsDisposed)
     End Sub
 
-    <Fact>
-    Public Sub AboutShowsTheDeveloper()
+    ''' <summary>Runs show and closes the first message box that it opens; returns "title: text".</summary>
+    Private Function CloseMessageBox(show As Action) As String
         Dim shown As String = Nothing
         Using closer As New Timer With {.Interval = 100}
             AddHandler closer.Tick,
@@ -84,10 +84,16 @@ Public Class Retr0MainTests
                     Next
                 End Sub
             closer.Start()
-            Main.Show()
-            Raise(Main.Retr0Label, "OnClick", EventArgs.Empty)
+            show()
         End Using
-        Assert.Equal("About: Developed By: Sample Developer", shown)
+        Return shown
+    End Function
+
+    <Fact>
+    Public Sub AboutShowsTheDeveloper()
+        Main.Show()
+        Assert.Equal("About: Developed By: Sample Developer",
+                     CloseMessageBox(Sub() Raise(Main.Retr0Label, "OnClick", EventArgs.Empty)))
     End Sub
 
     <Fact>
@@ -119,6 +125,26 @@ Public Class Retr0MainTests
                      Directory.GetFiles(files, "*", SearchOption.AllDirectories).Select(Function(f) f.Substring(files.Length + 1)).OrderBy(Function(f) f))
         Assert.Equal("read me", File.ReadAllText(Path.Combine(files, "README.txt")))
         Assert.Equal("@echo tool", File.ReadAllText(Path.Combine(files, "Programs", "Tool.bat")))
+        Assert.False(Directory.Exists(TempFolder))
+    End Sub
+
+    <Fact>
+    Public Sub DownloadFromAnUnreachableServerStopsAndRemovesTheTempFolder()
+        Dim probe As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        probe.Start()
+        Global.Retr0.My.MySettings.Default("DownloadAddress") = "http://127.0.0.1:" & CType(probe.LocalEndpoint, Net.IPEndPoint).Port & "/Retr0-Files/zip/master"
+        probe.Stop()
+        Main.Show()
+        Dim shown As String = CloseMessageBox(
+            Sub()
+                Main.DLButton.PerformClick()
+                While Main.Timer.Enabled
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(10)
+                End While
+            End Sub)
+        Assert.Equal("Error!: Download Failed!", shown)
+        Assert.Equal(0, Main.Fronting.Width)
         Assert.False(Directory.Exists(TempFolder))
     End Sub
 End Class
