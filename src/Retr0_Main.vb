@@ -23,11 +23,7 @@ Public Class Retr0_Main
     End Sub
     Private Sub Me_MouseMove(sender As Object, e As MouseEventArgs) Handles TPanel.MouseMove, MyBase.MouseMove
         If IsFormBeingDragged Then
-            Dim p As Point = New Point
-            p.X = Me.Location.X + (e.X - MouseDownX)
-            p.Y = Me.Location.Y + (e.Y - MouseDownY)
-            Me.Location = p
-            p = Nothing
+            Me.Location = New Point(Me.Location.X + (e.X - MouseDownX), Me.Location.Y + (e.Y - MouseDownY))
         End If
     End Sub
 
