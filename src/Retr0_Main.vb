@@ -33,7 +33,7 @@ Public Class Retr0_Main
         If My.Computer.FileSystem.DirectoryExists(PreCheck) Then
             My.Computer.FileSystem.DeleteDirectory(PreCheck, DeleteDirectoryOption.DeleteAllContents)
         End If
-        VerLabel.Text = My.Settings.VersionNumber.ToString()
+        VerLabel.Text = My.Settings.VersionNumber
     End Sub
     ' Exit Button
     Private Sub ExitButton_MouseHover(sender As Object, e As EventArgs) Handles ExitButton.MouseHover
