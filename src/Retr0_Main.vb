@@ -107,13 +107,13 @@ Public Class Retr0_Main
                     Timer.Stop()
                     Fronting.Width = 0
                     My.Computer.FileSystem.DeleteDirectory("C:\Retr0-Temp", DeleteDirectoryOption.DeleteAllContents)
-                    MsgBox("Download Failed!", 0, "Error!")
+                    MsgBox("Download Failed!", MsgBoxStyle.OkOnly, "Error!")
                 End Try
             ElseIf My.Computer.Network.IsAvailable = False Then
                 ' Resetting the width stops the 200 px cleaning step from running.
                 Timer.Stop()
                 Fronting.Width = 0
-                MsgBox("No Internet Connection!", 0, "Error!")
+                MsgBox("No Internet Connection!", MsgBoxStyle.OkOnly, "Error!")
             End If
         End If
         If Fronting.Width = 200 Then
@@ -125,6 +125,6 @@ Public Class Retr0_Main
 
     ' About
     Private Sub Retr0Label_Click(sender As Object, e As EventArgs) Handles Retr0Label.Click
-        MsgBox("Developed By: Sample Developer", 0, "About")
+        MsgBox("Developed By: Sample Developer", MsgBoxStyle.OkOnly, "About")
     End Sub
 End Class
